@@ -258,7 +258,7 @@ namespace LANRELIX.Business
                     {
                         // A Física contact is checked as a CPF. Any other type is checked as a
                         // CNPJ.
-                        if (Item.Tipo == Contato.eTipo.Física)
+                        if (Item.Tipo == Contato.eTipo.FISICA)
                         {
                             if (!Geral.Functions.CPF_Correto(Item.CNPJCPF))
                             {

@@ -3,6 +3,11 @@ Imports System.IO
 Public Class Sistema
     Private Const HASH_TABLE As String = "/X9#cZ@2aPq&A!N>?QSx8*0\jLvW{ç;]+hg}"
 
+    ''' <summary>
+    ''' The page settings that the page setup edits and the contact report prints with.
+    ''' </summary>
+    Public Shared PageSettings As New Drawing.Printing.PageSettings
+
     Public Sub New()
         Dim libName As Byte() = System.Reflection.Assembly.GetExecutingAssembly().GetName().GetPublicKeyToken()
         Dim appName As Byte() = System.Reflection.Assembly.GetEntryAssembly().GetName().GetPublicKeyToken()

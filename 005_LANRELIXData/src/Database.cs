@@ -1,7 +1,7 @@
 namespace LANRELIX.Data
 {
 	using Microsoft.VisualBasic.CompilerServices;
-	using LANRELIX.Objects.Database;
+	using static LANRELIX.Objects.Database;
 	using System;
 	using System.Data;
 	using System.Data.Common;

@@ -2,7 +2,7 @@ namespace LANRELIX.Data
 {
 	using Microsoft.VisualBasic;
 	using Microsoft.VisualBasic.CompilerServices;
-	using LANRELIX.Objects.Database;
+	using static LANRELIX.Objects.Database;
 	using System;
 	using System.Security.Cryptography;
 	using System.Text;
@@ -130,6 +130,20 @@ namespace LANRELIX.Data
 					throw new Exception("Operação não permitida no estado atual.");
 				}
 			}
+		}
+
+		/// <summary>
+		/// Drops the transaction without committing it: its connection is closed if open, which
+		/// discards its writes, and AutoCommit is true again.
+		/// </summary>
+		public static void CancelTransaction()
+		{
+			if (Geral._TransactionDatabase != null && Geral._TransactionDatabase.Connection.State != System.Data.ConnectionState.Closed)
+			{
+				Geral._TransactionDatabase.Connection.Close();
+			}
+			Geral._TransactionDatabase = null;
+			Geral._AutoCommit = true;
 		}
 
 		public static DateTime DataHora()
