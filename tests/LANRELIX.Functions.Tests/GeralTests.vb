@@ -2,6 +2,12 @@ Public Class GeralTests
 
     Private ReadOnly Funcoes As New LANRELIX.Functions.Geral
 
+    Shared Sub New()
+        ' Starts Mono's timer thread now: the runner's exit watchdog would start it while the
+        ' runtime shuts down, which Mono 6.8 sometimes aborts on.
+        Threading.Tasks.Task.Delay(1).Wait()
+    End Sub
+
     <Fact>
     Public Sub CPF_and_CNPJ_are_formatted_checked_and_get_their_digits()
         Assert.Equal("35", Funcoes.CPF_Digito("111444777"))

@@ -16,10 +16,17 @@ namespace LANRELIX.Tests
 	/// </summary>
 	static class Dados
 	{
+		static Dados()
+		{
+			// Starts Mono's timer thread now: the runner's exit watchdog would start it while the
+			// runtime shuts down, which Mono 6.8 sometimes aborts on.
+			System.Threading.Tasks.Task.Delay(1).Wait();
+		}
+
 		public static string Novo(bool comSchema = true)
 		{
 			Thread.CurrentThread.CurrentUICulture = new CultureInfo("pt-BR");
-			string file = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() + ".mdb");
+			string file = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Teste.mdb");
 			File.WriteAllBytes(file, new byte[0]);
 			Geral.DatabaseInfo = new OleDBDatabase("Microsoft.Jet.OLEDB.4.0", file, "");
 			if (comSchema)
