@@ -306,6 +306,8 @@ Partial Class FrmPrincipal
         '
         resources.ApplyResources(Me.TxtPesquisar, "TxtPesquisar")
         Me.TxtPesquisar.Name = "TxtPesquisar"
+        'Mono lays the box out at its text box's preferred width, which is 0 while empty
+        Me.TxtPesquisar.TextBox.MinimumSize = New System.Drawing.Size(150, 0)
         '
         'BtnLocalizar
         '

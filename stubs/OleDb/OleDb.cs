@@ -19,6 +19,7 @@ namespace System.Data.OleDb
 		static OleDbConnection()
 		{
 			SqliteFunction.RegisterFunction(typeof(JetLike));
+			SqliteFunction.RegisterFunction(typeof(JetCollation));
 		}
 
 		public string ConnectionString { get; set; }
@@ -156,6 +157,19 @@ namespace System.Data.OleDb
 		public int Fill(DataSet dataSet)
 		{
 			return new SqliteDataAdapter(SelectCommand.ToSqlite()).Fill(dataSet);
+		}
+	}
+
+	/// <summary>
+	/// Jet's text order in place of SQLite's NOCASE, which the schema gives the names: case
+	/// ignored, and an accented letter beside its plain one.
+	/// </summary>
+	[SqliteFunction(Name = "NOCASE", FuncType = FunctionType.Collation)]
+	internal class JetCollation : SqliteFunction
+	{
+		public override int Compare(string param1, string param2)
+		{
+			return string.Compare(param1, param2, StringComparison.InvariantCultureIgnoreCase);
 		}
 	}
 
