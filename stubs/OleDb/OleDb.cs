@@ -91,8 +91,8 @@ namespace System.Data.OleDb
 			Value = value;
 		}
 
-		public string ParameterName { get; set; }
-		public object Value { get; set; }
+		internal string ParameterName { get; set; }
+		internal object Value { get; set; }
 		public DbType? DbType { get; set; }
 	}
 

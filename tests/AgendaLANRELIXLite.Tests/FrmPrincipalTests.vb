@@ -127,4 +127,38 @@ Public Class FrmPrincipalTests
         Assert.True(Paginas > 1, "pages: " & Paginas)
     End Sub
 
+    <Fact>
+    Public Sub The_email_is_asked_on_a_start_until_it_is_registered()
+        Instalar("Ana")
+        Email = False
+        AgendaLANRELIXLite.My.MySettings.Default.Email = False
+        AoAbrir(Sub(Pedido As FrmEmail)
+                    Responder(DialogResult.OK)
+                    Pedido.BtnCancelar.PerformClick()
+                End Sub)
+        Dim Janela As New FrmPrincipal
+        Janela.Show()
+        Assert.Equal({"O cadastro do e-mail será solicitado novamente na próxima vez que o programa for aberto."}, Mensagens)
+        Assert.True(Email)
+        Assert.False(AgendaLANRELIXLite.My.MySettings.Default.Email)
+        Assert.Equal({"Ana"}, Itens(Janela.LstContatos))
+    End Sub
+
+    <Fact>
+    Public Sub About_shows_the_version_and_exit_leaves_the_AgendaSICPRO_offer_open()
+        Instalar()
+        Dim Janela As New FrmPrincipal
+        Janela.Show()
+        Dim Versao As String = Nothing
+        AoAbrir(Sub(Sobre As FrmSobre)
+                    Versao = Sobre.LblProduto.Text
+                    Sobre.BtnSair.PerformClick()
+                End Sub)
+        Janela.BtnSobre.PerformClick()
+        Janela.BtnSair.PerformClick()
+        Assert.Equal("AgendaLANRELIX Lite 5.0.1", Versao)
+        Assert.True(Janela.IsDisposed)
+        Assert.Contains(Application.OpenForms.Cast(Of Form), Function(F) TypeOf F Is FrmAgendaSICPRO AndAlso F.Visible AndAlso Not F.Modal)
+    End Sub
+
 End Class
