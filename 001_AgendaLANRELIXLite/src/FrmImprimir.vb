@@ -28,7 +28,12 @@ Public Class FrmImprimir
 
             If (Me.PrintDialog.ShowDialog = Windows.Forms.DialogResult.OK) Then
 
+                ' Mono's preview leaves its own controller on the document, so Print() would draw
+                ' into the preview again; print through a standard one and give the preview its own back.
+                Dim Controlador As Drawing.Printing.PrintController = Me.PrintDocument.PrintController
+                Me.PrintDocument.PrintController = New Drawing.Printing.StandardPrintController
                 Me.PrintDocument.Print()
+                Me.PrintDocument.PrintController = Controlador
 
             End If
 

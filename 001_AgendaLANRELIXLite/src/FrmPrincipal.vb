@@ -81,6 +81,9 @@ Public Class FrmPrincipal
         ' Idioma is True only when this form closes to make way for a new instance. Only a real
         ' exit shows FrmAgendaSICPRO.
         If Not Idioma Then
+            ' Mono's print preview leaves its hidden status form open, and the program ends only
+            ' when every form is closed.
+            If Application.OpenForms("PrintingDialog") IsNot Nothing Then Application.OpenForms("PrintingDialog").Close()
             FrmAgendaSICPRO.Show()
         End If
     End Sub

@@ -55,7 +55,8 @@ Module Globais
         With LANRELIX.Functions.Sistema.PageSettings
             .Margins = New Drawing.Printing.Margins(My.Settings.Left_Margin, My.Settings.Right_Margin, My.Settings.Top_Margin, My.Settings.Bottom_Margin)
             For Each Papel As Drawing.Printing.PaperSize In .PrinterSettings.PaperSizes
-                If Papel.Kind = My.Settings.Paper Then .PaperSize = Papel
+                ' Mono lists most papers, A4 among them, as Custom, which the kind alone cannot restore.
+                If Papel.Kind = My.Settings.Paper AndAlso Papel.Kind <> Drawing.Printing.PaperKind.Custom Then .PaperSize = Papel
             Next
         End With
     End Sub

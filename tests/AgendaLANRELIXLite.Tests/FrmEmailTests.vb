@@ -7,7 +7,7 @@ Public Class FrmEmailTests
 
     Private Function Pedido(ByVal Endereco As String, ByVal Servico As String) As FrmEmail
         Mensagens.Clear()
-        AgendaLANRELIXLite.My.MySettings.Default.Email_URL = Servico
+        AgendaLANRELIXLite.My.MySettings.Default("Email_URL") = Servico
         Dim Dialogo As New FrmEmail
         Dialogo.Show()
         Dialogo.TxtEmail.Text = Endereco
@@ -49,6 +49,16 @@ Public Class FrmEmailTests
         Dim Dialogo As FrmEmail = Pedido("ana@mail.com", "http://localhost:1/email")
         Assert.Equal({"Não foi possível cadastrar o e-mail. Tente novamente mais tarde."}, Mensagens)
         Assert.Equal(DialogResult.None, Dialogo.DialogResult)
+    End Sub
+
+    <Fact>
+    Public Sub The_service_address_survives_a_save()
+        ' Mono saves a setting left at its default as an empty value.
+        With AgendaLANRELIXLite.My.MySettings.Default
+            .Save()
+            .Reload()
+            Assert.Equal(CStr(.Properties("Email_URL").DefaultValue), .Email_URL)
+        End With
     End Sub
 
 End Class

@@ -104,27 +104,49 @@ Public Class FrmPrincipalTests
     End Sub
 
     <Fact>
-    Public Sub The_report_previews_every_contact_over_several_pages()
+    Public Sub The_report_previews_and_prints_every_contact_over_several_pages()
         Instalar(Enumerable.Range(1, 70).Select(Function(I) "Contato " & I.ToString("00")).ToArray())
         Dim Janela As New FrmPrincipal
         Janela.Show()
         Dim Paginas As Integer = 0
+        Dim Impressas As Integer = 0
+        ' The preview draws its pages from its own message loop.
+        Dim Previa As Action(Of Form) = Sub(Dialogo)
+                                            For Vez As Integer = 1 To 100
+                                                Application.DoEvents()
+                                                If Paginas > 0 Then Exit For
+                                                Threading.Thread.Sleep(20)
+                                            Next
+                                            Dialogo.Close()
+                                        End Sub
         AoAbrir(Sub(Relatorio As FrmImprimir)
-                    AddHandler Relatorio.PrintDocument.PrintPage, Sub(Documento, Pagina) Paginas += 1
-                    AoAbrir(Sub(Previa)
-                                ' The preview draws its pages from its own message loop.
-                                For Vez As Integer = 1 To 100
-                                    Application.DoEvents()
-                                    If Paginas > 0 Then Exit For
-                                    Threading.Thread.Sleep(20)
-                                Next
-                                Previa.Close()
-                            End Sub)
+                    AddHandler Relatorio.PrintDocument.PrintPage, Sub(Documento, Pagina)
+                                                                      If Relatorio.PrintDocument.PrintController.IsPreview Then Paginas += 1 Else Impressas += 1
+                                                                  End Sub
+                    AoAbrir(Previa)
+                    Relatorio.BtnVideo.PerformClick()
+                    AoAbrir(Sub(Impressora) Impressora.DialogResult = DialogResult.OK)
+                    Relatorio.BtnImpressora.PerformClick()
+                    AoAbrir(Previa)
                     Relatorio.BtnVideo.PerformClick()
                     Relatorio.Close()
                 End Sub)
         Janela.BtnImprimir.PerformClick()
-        Assert.True(Paginas > 1, "pages: " & Paginas)
+        Assert.True(Impressas > 1, "printed pages: " & Impressas)
+        Assert.Equal(2 * Impressas, Paginas)
+
+        ' An exit after the previews leaves no form behind to keep the program running.
+        Janela.BtnSair.PerformClick()
+        Assert.Null(Application.OpenForms("PrintingDialog"))
+    End Sub
+
+    <Fact>
+    Public Sub A_start_restores_no_custom_paper_in_place_of_the_saved_one()
+        Instalar()
+        ' Under Mono, page setup saves A4 as the kind Custom.
+        AgendaLANRELIXLite.My.MySettings.Default.Paper = Drawing.Printing.PaperKind.Custom
+        Inicializar()
+        Assert.Equal(Drawing.Printing.PaperKind.A4, LANRELIX.Functions.Sistema.PageSettings.PaperSize.Kind)
     End Sub
 
     <Fact>

@@ -91,6 +91,8 @@ Public Module Janelas
     End Sub
 
     Private Sub Relogio_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Relogio.Tick
+        ' A dialog kept for reuse, such as the print preview, is taken again when it shows again.
+        Tratadas.RemoveAll(Function(F) Not F.Visible)
         Dim Nova As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(F) F.Modal AndAlso Not Tratadas.Contains(F))
         If Nova Is Nothing OrElse Acoes.Count = 0 Then Exit Sub
         Tratadas.Add(Nova)

@@ -121,14 +121,11 @@ Namespace My
             End Set
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("http://localhost:8731/email")> _
-        Public Property Email_URL() As String
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("http://localhost:8731/email")> _
+        Public ReadOnly Property Email_URL() As String
             Get
                 Return CType(Me("Email_URL"), String)
             End Get
-            Set(ByVal value As String)
-                Me("Email_URL") = value
-            End Set
         End Property
     End Class
 
