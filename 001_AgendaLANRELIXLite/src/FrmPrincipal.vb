@@ -81,9 +81,11 @@ Public Class FrmPrincipal
         ' Idioma is True only when this form closes to make way for a new instance. Only a real
         ' exit shows FrmAgendaSICPRO.
         If Not Idioma Then
-            ' Mono's print preview leaves its hidden status form open, and the program ends only
+            ' Mono's print preview leaves its hidden status forms open, and the program ends only
             ' when every form is closed.
-            If Application.OpenForms("PrintingDialog") IsNot Nothing Then Application.OpenForms("PrintingDialog").Close()
+            For Indice As Integer = Application.OpenForms.Count - 1 To 0 Step -1
+                If Application.OpenForms(Indice).Name = "PrintingDialog" Then Application.OpenForms(Indice).Close()
+            Next
             FrmAgendaSICPRO.Show()
         End If
     End Sub

@@ -125,7 +125,7 @@ Public Class FrmPrincipalTests
                                                                   End Sub
                     AoAbrir(Previa)
                     Relatorio.BtnVideo.PerformClick()
-                    AoAbrir(Sub(Impressora) Impressora.DialogResult = DialogResult.OK)
+                    AoAbrir(Sub(Impressora) Impressora.AcceptButton.PerformClick())
                     Relatorio.BtnImpressora.PerformClick()
                     AoAbrir(Previa)
                     Relatorio.BtnVideo.PerformClick()
