@@ -112,9 +112,10 @@ Public Class FrmPrincipalTests
         Dim Impressas As Integer = 0
         ' The preview draws its pages from its own message loop.
         Dim Previa As Action(Of Form) = Sub(Dialogo)
+                                            Dim Antes As Integer = Paginas
                                             For Vez As Integer = 1 To 100
                                                 Application.DoEvents()
-                                                If Paginas > 0 Then Exit For
+                                                If Paginas > Antes Then Exit For
                                                 Threading.Thread.Sleep(20)
                                             Next
                                             Dialogo.Close()
