@@ -94,7 +94,10 @@ Public Class FrmImprimir
         Dim Email As Integer = 0
 
 
-        e.Graphics.DrawImageUnscaled(My.Resources.Resources.Logo_Impressao, e.MarginBounds.Left, e.MarginBounds.Top)
+        ' The resource gives a new bitmap on each read, so it is released once drawn.
+        Using Logo As Bitmap = My.Resources.Resources.Logo_Impressao
+            e.Graphics.DrawImageUnscaled(Logo, e.MarginBounds.Left, e.MarginBounds.Top)
+        End Using
 
         e.Graphics.DrawString(My.Resources.Strings.RELATORIO_CONTATOS, FonteTitulo, Brushes.Navy, e.MarginBounds.Left + 70, e.MarginBounds.Top + 5)
         e.Graphics.DrawString("AgendaLANRELIX Lite 5.0.1", FonteTexto, Brushes.Black, e.MarginBounds.Left + 70, e.MarginBounds.Top + 30)
@@ -133,14 +136,15 @@ Public Class FrmImprimir
 
         Row = Me.DataSet.Tables(0)
 
-        ' The loop ends when all records are printed or the next row would pass the page's bottom
-        ' limit. Records left over are printed on the next page, because RegistroAtual keeps its
+        ' The loop ends when all records are printed or a 20-unit row would pass the bottom
+        ' margin. Records left over are printed on the next page, because RegistroAtual keeps its
         ' value between PrintPage calls.
-        Do While (Me.RegistroAtual < Row.Rows.Count) And (Top < e.MarginBounds.Height - 20)
+        Do While (Me.RegistroAtual < Row.Rows.Count) And (Top < e.MarginBounds.Bottom - 20)
 
             Dim Heights As Integer = 20
 
             'DrawString...
+            Right.Dispose()
             Right = New StringFormat()
             Right.FormatFlags += StringFormatFlags.NoWrap
             Right.Trimming = StringTrimming.EllipsisCharacter
@@ -189,6 +193,10 @@ Public Class FrmImprimir
         Loop
 
         Row = Nothing
+        Right.Dispose()
+        FonteTitulo.Dispose()
+        FonteTexto.Dispose()
+        FonteCabecalho.Dispose()
 
         ' Setting HasMorePages to True makes PrintPage run again for the next page, and that page
         ' gets the increased page number.
