@@ -97,31 +97,38 @@ namespace LANRELIX.Objects
 				// With no resolver, external DTDs and entities are not fetched while reading.
 				reader.XmlResolver = null;
 
-				reader.Read();
-				while (!reader.EOF)
+				try
 				{
-					// Element names are matched anywhere in the document, whatever their nesting.
-					// A repeated element overwrites the earlier value, and an element that is
-					// missing keeps the empty default.
-					switch (reader.Name)
+					reader.Read();
+					while (!reader.EOF)
 					{
-						case "provider":
-							// ReadElementContentAsString moves the reader past the end tag, so no
-							// Read() is needed on these branches.
-							database.Provider = reader.ReadElementContentAsString();
-							break;
-						case "filename":
-							database.Filename = reader.ReadElementContentAsString();
-							break;
-						case "password":
-							database.Password = reader.ReadElementContentAsString();
-							break;
-						default:
-							reader.Read();
-							break;
+						// Element names are matched anywhere in the document, whatever their nesting.
+						// A repeated element overwrites the earlier value, and an element that is
+						// missing keeps the empty default.
+						switch (reader.Name)
+						{
+							case "provider":
+								// ReadElementContentAsString moves the reader past the end tag, so no
+								// Read() is needed on these branches.
+								database.Provider = reader.ReadElementContentAsString();
+								break;
+							case "filename":
+								database.Filename = reader.ReadElementContentAsString();
+								break;
+							case "password":
+								database.Password = reader.ReadElementContentAsString();
+								break;
+							default:
+								reader.Read();
+								break;
+						}
 					}
 				}
-				reader.Close();
+				finally
+				{
+					// A malformed document throws while reading, so the file is released here.
+					reader.Close();
+				}
 
 				return database;
 			}
