@@ -226,7 +226,7 @@ namespace LANRELIX.Data
 					OleDbDataAdapter oleDbDataAdapter = new OleDbDataAdapter();
 					DataSet dataSet = new DataSet();
 					// The connection may already be open, so it is opened only when closed, and it
-					// is closed again once the fill is done.
+					// is closed again once the fill is done or has failed.
 					if (this.Connection.State == ConnectionState.Closed)
 					{
 						this.Connection.Open();
@@ -239,6 +239,7 @@ namespace LANRELIX.Data
 				catch (Exception ex)
 				{
 					ProjectData.SetProjectError(ex);
+					this.Connection.Close();
 					throw;
 				}
 				return result;
@@ -274,6 +275,8 @@ namespace LANRELIX.Data
 				catch (Exception ex)
 				{
 					ProjectData.SetProjectError(ex);
+					// A failed auto-commit write closes the connection it opened.
+					this.Connection.Close();
 					throw;
 				}
 				return result;
