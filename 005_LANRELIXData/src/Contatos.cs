@@ -6,8 +6,7 @@ namespace LANRELIX.Data
 	using System;
 	using System.Data;
 	using System.Reflection;
-	using System.Runtime.CompilerServices;
-
+	
 	/// <summary>
 	/// Every query method sets CommandText before adding parameters, because setting it replaces
 	/// the command and so drops parameters left from an earlier call.
@@ -59,18 +58,16 @@ namespace LANRELIX.Data
 		{
 			unchecked
 			{
-				DataSet result;
 				try
 				{
 					this._Database.CommandText = "SELECT TOP 1 * FROM Contatos ORDER BY Codigo DESC";
-					result = this._Database.Execute();
+					return this._Database.Execute();
 				}
 				catch (Exception ex)
 				{
 					ProjectData.SetProjectError(ex);
 					throw;
 				}
-				return result;
 			}
 		}
 
@@ -82,19 +79,17 @@ namespace LANRELIX.Data
 		{
 			unchecked
 			{
-				DataSet result;
 				try
 				{
 					this._Database.CommandText = "SELECT * FROM Contatos WHERE Codigo=@PRM1";
 					this._Database.Create_Parameter("@PRM1", Value, DbType.UInt32);
-					result = this._Database.Execute();
+					return this._Database.Execute();
 				}
 				catch (Exception ex)
 				{
 					ProjectData.SetProjectError(ex);
 					throw;
 				}
-				return result;
 			}
 		}
 
@@ -106,19 +101,17 @@ namespace LANRELIX.Data
 		{
 			unchecked
 			{
-				DataSet result;
 				try
 				{
 					this._Database.CommandText = "SELECT * FROM Contatos WHERE Nome LIKE @PRM1";
 					this._Database.Create_Parameter("@PRM1", Value, DbType.String);
-					result = this._Database.Execute();
+					return this._Database.Execute();
 				}
 				catch (Exception ex)
 				{
 					ProjectData.SetProjectError(ex);
 					throw;
 				}
-				return result;
 			}
 		}
 
@@ -130,14 +123,13 @@ namespace LANRELIX.Data
 		{
 			unchecked
 			{
-				DataSet result;
 				try
 				{
-					string text = "SELECT * FROM Contatos ";
+					string sql = "SELECT * FROM Contatos ";
 					string value = string.Empty;
 					if (Operators.CompareString(Letra, "*", false) != 0)
 					{
-						text += "WHERE Contatos.Nome LIKE @PRM1 ";
+						sql += "WHERE Contatos.Nome LIKE @PRM1 ";
 						// Texto_Pesquisa wraps its result in "%...%"; the Mid call then keeps
 						// everything after the first character, so only the trailing % stays and
 						// the match is anchored at the start. With "a", "%[a,á,à,â,ã]%" becomes
@@ -147,33 +139,31 @@ namespace LANRELIX.Data
 					}
 					else
 					{
-						text += "WHERE Contatos.Nome NOT LIKE @PRM1 ";
+						sql += "WHERE Contatos.Nome NOT LIKE @PRM1 ";
 						// Strips the brackets, commas and % that Texto_Pesquisa adds, leaving only
 						// the letters and their accented forms, so they can be rebuilt into a
 						// single character class.
 						string letters = Geral.Texto_Pesquisa("ABCDEFGHIJKLMNOPQRSTUVWXYZ").Replace("[", string.Empty).Replace("]", string.Empty).Replace(",", string.Empty).Replace("%", string.Empty);
 						value = "[";
-						string source = letters;
-						for (int i = 0; i < source.Length; i = checked(i + 1))
+						for (int i = 0; i < letters.Length; i++)
 						{
-							char c = source[i];
+							char c = letters[i];
 							value = value + c.ToString() + ",";
 						}
 						// Drops the trailing comma and closes the class, giving "[A,Á,...,Z]%", so
 						// NOT LIKE keeps names whose first character is none of those letters.
 						value = Strings.Left(value, checked(value.Length - 1)) + "]%";
 					}
-					text += "ORDER BY Contatos.Nome";
-					this._Database.CommandText = text;
+					sql += "ORDER BY Contatos.Nome";
+					this._Database.CommandText = sql;
 					this._Database.Create_Parameter("@PRM1", value, DbType.String);
-					result = this._Database.Execute();
+					return this._Database.Execute();
 				}
 				catch (Exception ex)
 				{
 					ProjectData.SetProjectError(ex);
 					throw;
 				}
-				return result;
 			}
 		}
 
@@ -181,18 +171,16 @@ namespace LANRELIX.Data
 		{
 			unchecked
 			{
-				DataSet result;
 				try
 				{
 					this._Database.CommandText = "SELECT * FROM Contatos ORDER BY Contatos.Nome";
-					result = this._Database.Execute();
+					return this._Database.Execute();
 				}
 				catch (Exception ex)
 				{
 					ProjectData.SetProjectError(ex);
 					throw;
 				}
-				return result;
 			}
 		}
 
@@ -200,21 +188,19 @@ namespace LANRELIX.Data
 		{
 			unchecked
 			{
-				DataSet result;
 				try
 				{
 					this._Database.CommandText = "SELECT * FROM Contatos WHERE Contatos.Nome LIKE @PRM1 ORDER BY Contatos.Nome";
 					// Each space becomes %, so the words must appear in that order with anything
 					// between them. "ana silva" matches "Ana Maria da Silva".
 					this._Database.Create_Parameter("@PRM1", Strings.Replace(Geral.Texto_Pesquisa(Value), Strings.Space(1), "%", 1, -1, CompareMethod.Binary), DbType.String);
-					result = this._Database.Execute();
+					return this._Database.Execute();
 				}
 				catch (Exception ex)
 				{
 					ProjectData.SetProjectError(ex);
 					throw;
 				}
-				return result;
 			}
 		}
 
@@ -236,7 +222,7 @@ namespace LANRELIX.Data
 					this._Database.Create_Parameter("@PRM7", Item.IERG, DbType.String);
 					// DateTime.MinValue stands for no birth date and is stored as NULL. This
 					// overload takes its type from the value.
-					this._Database.Create_Parameter("@PRM8", RuntimeHelpers.GetObjectValue(Interaction.IIf(DateTime.Compare(Item.DataNascimento, DateTime.MinValue) == 0, DBNull.Value, Item.DataNascimento)));
+					this._Database.Create_Parameter("@PRM8", Interaction.IIf(DateTime.Compare(Item.DataNascimento, DateTime.MinValue) == 0, DBNull.Value, Item.DataNascimento));
 					this._Database.Create_Parameter("@PRM9", Item.Endereco, DbType.String);
 					this._Database.Create_Parameter("@PRM10", Item.Numero, DbType.String);
 					this._Database.Create_Parameter("@PRM11", Item.Cidade, DbType.String);
@@ -272,7 +258,7 @@ namespace LANRELIX.Data
 					this._Database.Create_Parameter("@PRM6", Item.CNPJCPF, DbType.String);
 					this._Database.Create_Parameter("@PRM7", Item.IERG, DbType.String);
 					// Same rule as Insert: DateTime.MinValue is stored as NULL.
-					this._Database.Create_Parameter("@PRM8", RuntimeHelpers.GetObjectValue(Interaction.IIf(DateTime.Compare(Item.DataNascimento, DateTime.MinValue) == 0, DBNull.Value, Item.DataNascimento)));
+					this._Database.Create_Parameter("@PRM8", Interaction.IIf(DateTime.Compare(Item.DataNascimento, DateTime.MinValue) == 0, DBNull.Value, Item.DataNascimento));
 					this._Database.Create_Parameter("@PRM9", Item.Endereco, DbType.String);
 					this._Database.Create_Parameter("@PRM10", Item.Numero, DbType.String);
 					this._Database.Create_Parameter("@PRM11", Item.Cidade, DbType.String);

@@ -7,8 +7,7 @@ namespace LANRELIX.Data
 	using System.Data.Common;
 	using System.Data.OleDb;
 	using System.Reflection;
-	using System.Runtime.CompilerServices;
-
+	
 	public class Database
 	{
 		/// <summary>
@@ -23,18 +22,11 @@ namespace LANRELIX.Data
 			{
 				get
 				{
-					unchecked
-					{
-						OleDbTransaction result = this._Transaction;
-						return result;
-					}
+					return this._Transaction;
 				}
 				set
 				{
-					unchecked
-					{
-						this._Transaction = value;
-					}
+					this._Transaction = value;
 				}
 			}
 
@@ -66,20 +58,18 @@ namespace LANRELIX.Data
 			{
 				unchecked
 				{
-					int result;
 					try
 					{
 						// OLE DB will not run a command on a connection with an open transaction
 						// unless the command is enlisted in it.
 						base.Command.Transaction = this.Transaction;
-						result = base.Command.ExecuteNonQuery();
+						return base.Command.ExecuteNonQuery();
 					}
 					catch (Exception ex)
 					{
 						ProjectData.SetProjectError(ex);
 						throw;
 					}
-					return result;
 				}
 			}
 		}
@@ -92,11 +82,7 @@ namespace LANRELIX.Data
 		{
 			get
 			{
-				unchecked
-				{
-					OleDbConnection connection = this._Connection;
-					return connection;
-				}
+				return this._Connection;
 			}
 		}
 
@@ -104,21 +90,14 @@ namespace LANRELIX.Data
 		{
 			get
 			{
-				unchecked
-				{
-					OleDbCommand command = this._Command;
-					return command;
-				}
+				return this._Command;
 			}
 			// Every command is bound to this instance's connection, including commands moved in
 			// from another Database.
 			set
 			{
-				unchecked
-				{
-					this._Command = value;
-					this._Command.Connection = this.Connection;
-				}
+				this._Command = value;
+				this._Command.Connection = this.Connection;
 			}
 		}
 
@@ -126,22 +105,15 @@ namespace LANRELIX.Data
 		{
 			get
 			{
-				unchecked
-				{
-					string commandText = this.Command.CommandText;
-					return commandText;
-				}
+				return this.Command.CommandText;
 			}
 			set
 			{
-				unchecked
-				{
-					// Each new text gets a new command, so parameters from the last statement are
-					// dropped. Add parameters after this, never before it.
-					this.Command = this.Connection.CreateCommand();
-					this.Command.CommandType = CommandType.Text;
-					this.Command.CommandText = value;
-				}
+				// Each new text gets a new command, so parameters from the last statement are
+				// dropped. Add parameters after this, never before it.
+				this.Command = this.Connection.CreateCommand();
+				this.Command.CommandType = CommandType.Text;
+				this.Command.CommandText = value;
 			}
 		}
 
@@ -202,7 +174,7 @@ namespace LANRELIX.Data
 		{
 			unchecked
 			{
-				OleDbParameter oleDbParameter = new OleDbParameter(Name, RuntimeHelpers.GetObjectValue(Value));
+				OleDbParameter oleDbParameter = new OleDbParameter(Name, Value);
 				oleDbParameter.DbType = Type;
 				this.Command.Parameters.Add(oleDbParameter);
 			}
@@ -212,7 +184,7 @@ namespace LANRELIX.Data
 		{
 			unchecked
 			{
-				this.Command.Parameters.AddWithValue(Name, RuntimeHelpers.GetObjectValue(Value));
+				this.Command.Parameters.AddWithValue(Name, Value);
 			}
 		}
 
@@ -220,7 +192,6 @@ namespace LANRELIX.Data
 		{
 			unchecked
 			{
-				DataSet result;
 				try
 				{
 					OleDbDataAdapter oleDbDataAdapter = new OleDbDataAdapter();
@@ -234,7 +205,7 @@ namespace LANRELIX.Data
 					oleDbDataAdapter.SelectCommand = this.Command;
 					oleDbDataAdapter.Fill(dataSet);
 					this.Connection.Close();
-					result = dataSet;
+					return dataSet;
 				}
 				catch (Exception ex)
 				{
@@ -242,7 +213,6 @@ namespace LANRELIX.Data
 					this.Connection.Close();
 					throw;
 				}
-				return result;
 			}
 		}
 
@@ -253,16 +223,14 @@ namespace LANRELIX.Data
 				int result;
 				try
 				{
-					int affected;
 					if (Geral.AutoCommit)
 					{
 						if (this.Connection.State == ConnectionState.Closed)
 						{
 							this.Connection.Open();
 						}
-						affected = this.Command.ExecuteNonQuery();
+						result = this.Command.ExecuteNonQuery();
 						this.Connection.Close();
-						result = affected;
 					}
 					else
 					{

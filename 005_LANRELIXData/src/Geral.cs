@@ -26,18 +26,11 @@ namespace LANRELIX.Data
 		{
 			get
 			{
-				unchecked
-				{
-					OleDBDatabase databaseInfo = Geral._DatabaseInfo;
-					return databaseInfo;
-				}
+				return Geral._DatabaseInfo;
 			}
 			set
 			{
-				unchecked
-				{
-					Geral._DatabaseInfo = value;
-				}
+				Geral._DatabaseInfo = value;
 			}
 		}
 
@@ -45,11 +38,7 @@ namespace LANRELIX.Data
 		{
 			get
 			{
-				unchecked
-				{
-					Database.TransactionDatabase transactionDatabase = Geral._TransactionDatabase;
-					return transactionDatabase;
-				}
+				return Geral._TransactionDatabase;
 			}
 		}
 
@@ -57,11 +46,7 @@ namespace LANRELIX.Data
 		{
 			get
 			{
-				unchecked
-				{
-					bool autoCommit = Geral._AutoCommit;
-					return autoCommit;
-				}
+				return Geral._AutoCommit;
 			}
 		}
 
@@ -162,61 +147,60 @@ namespace LANRELIX.Data
 		/// <summary>
 		/// Builds a LIKE pattern in which each vowel, C or N matches its accented forms too,
 		/// keeping the lower case of the input character; other characters pass unchanged. "São"
-		/// becomes "%[S,s]..." no, "%S[a,á,à,â,ã][o,ó,ò,ô,õ]%". A null Texto throws; an empty one
+		/// becomes "%S[a,á,à,â,ã][o,ó,ò,ô,õ]%". A null Texto throws; an empty one
 		/// gives "%%", which matches every name.
 		/// </summary>
 		public static string Texto_Pesquisa(string Texto)
 		{
 			unchecked
 			{
-				string text = null;
-				string text2 = null;
-				string text3 = Texto;
-				for (int i = 0; i < text3.Length; i = checked(i + 1))
+				string result = null;
+				string replacement = null;
+				for (int i = 0; i < Texto.Length; i++)
 				{
-					char c = text3[i];
-					text2 = null;
+					char c = Texto[i];
+					replacement = null;
 					// The character is upper-cased first, so one list covers both cases; "Ñ" and
 					// "Ç" are handled the same way.
 					if (Strings.InStr("AÁÀÂÃ", Conversions.ToString(c).ToUpper(), CompareMethod.Binary) > 0)
 					{
-						text2 = "[A,Á,À,Â,Ã]";
+						replacement = "[A,Á,À,Â,Ã]";
 					}
 					else if (Strings.InStr("EÉÈÊ", Conversions.ToString(c).ToUpper(), CompareMethod.Binary) > 0)
 					{
-						text2 = "[E,É,È,Ê]";
+						replacement = "[E,É,È,Ê]";
 					}
 					else if (Strings.InStr("IÍÌÎ", Conversions.ToString(c).ToUpper(), CompareMethod.Binary) > 0)
 					{
-						text2 = "[I,Í,Ì,Î]";
+						replacement = "[I,Í,Ì,Î]";
 					}
 					else if (Strings.InStr("OÓÒÔÕ", Conversions.ToString(c).ToUpper(), CompareMethod.Binary) > 0)
 					{
-						text2 = "[O,Ó,Ò,Ô,Õ]";
+						replacement = "[O,Ó,Ò,Ô,Õ]";
 					}
 					else if (Strings.InStr("UÚÙÛÜ", Conversions.ToString(c).ToUpper(), CompareMethod.Binary) > 0)
 					{
-						text2 = "[U,Ú,Ù,Û,Ü]";
+						replacement = "[U,Ú,Ù,Û,Ü]";
 					}
 					else if (Strings.InStr("CÇ", Conversions.ToString(c).ToUpper(), CompareMethod.Binary) > 0)
 					{
-						text2 = "[C,Ç]";
+						replacement = "[C,Ç]";
 					}
 					else if (Strings.InStr("NÑ", Conversions.ToString(c).ToUpper(), CompareMethod.Binary) > 0)
 					{
-						text2 = "[N,Ñ]";
+						replacement = "[N,Ñ]";
 					}
-					if (Operators.CompareString(text2, null, false) == 0)
+					if (Operators.CompareString(replacement, null, false) == 0)
 					{
-						text2 = Conversions.ToString(c);
+						replacement = Conversions.ToString(c);
 					}
 					else if (char.IsLower(c))
 					{
-						text2 = text2.ToLower();
+						replacement = replacement.ToLower();
 					}
-					text += text2;
+					result += replacement;
 				}
-				return "%" + text + "%";
+				return "%" + result + "%";
 			}
 		}
 
@@ -227,52 +211,51 @@ namespace LANRELIX.Data
 		{
 			unchecked
 			{
-				string text = null;
-				string text2 = null;
-				string text3 = Texto;
-				for (int i = 0; i < text3.Length; i = checked(i + 1))
+				string result = null;
+				string replacement = null;
+				for (int i = 0; i < Texto.Length; i++)
 				{
-					char c = text3[i];
-					text2 = null;
+					char c = Texto[i];
+					replacement = null;
 					if (Strings.InStr("AÁÀÂÃ", Conversions.ToString(c).ToUpper(), CompareMethod.Binary) > 0)
 					{
-						text2 = "A";
+						replacement = "A";
 					}
 					else if (Strings.InStr("EÉÈÊ", Conversions.ToString(c).ToUpper(), CompareMethod.Binary) > 0)
 					{
-						text2 = "E";
+						replacement = "E";
 					}
 					else if (Strings.InStr("IÍÌÎ", Conversions.ToString(c).ToUpper(), CompareMethod.Binary) > 0)
 					{
-						text2 = "I";
+						replacement = "I";
 					}
 					else if (Strings.InStr("OÓÒÔÕ", Conversions.ToString(c).ToUpper(), CompareMethod.Binary) > 0)
 					{
-						text2 = "O";
+						replacement = "O";
 					}
 					else if (Strings.InStr("UÚÙÛÜ", Conversions.ToString(c).ToUpper(), CompareMethod.Binary) > 0)
 					{
-						text2 = "U";
+						replacement = "U";
 					}
 					else if (Strings.InStr("CÇ", Conversions.ToString(c).ToUpper(), CompareMethod.Binary) > 0)
 					{
-						text2 = "C";
+						replacement = "C";
 					}
 					else if (Strings.InStr("NÑ", Conversions.ToString(c).ToUpper(), CompareMethod.Binary) > 0)
 					{
-						text2 = "N";
+						replacement = "N";
 					}
-					if (Operators.CompareString(text2, null, false) == 0)
+					if (Operators.CompareString(replacement, null, false) == 0)
 					{
-						text2 = Conversions.ToString(c);
+						replacement = Conversions.ToString(c);
 					}
 					else if (char.IsLower(c))
 					{
-						text2 = text2.ToLower();
+						replacement = replacement.ToLower();
 					}
-					text += text2;
+					result += replacement;
 				}
-				return text;
+				return result;
 			}
 		}
 
@@ -280,7 +263,6 @@ namespace LANRELIX.Data
 		{
 			unchecked
 			{
-				string result;
 				try
 				{
 					MD5CryptoServiceProvider md5Provider = new MD5CryptoServiceProvider();
@@ -288,14 +270,13 @@ namespace LANRELIX.Data
 					// text differ between machines with different code pages.
 					byte[] bytes = Encoding.Default.GetBytes(Value);
 					// 32 lower-case hex characters with no dashes.
-					result = Strings.Replace(BitConverter.ToString(md5Provider.ComputeHash(bytes)), "-", "", 1, -1, CompareMethod.Binary).ToLower();
+					return Strings.Replace(BitConverter.ToString(md5Provider.ComputeHash(bytes)), "-", "", 1, -1, CompareMethod.Binary).ToLower();
 				}
 				catch (Exception ex)
 				{
 					ProjectData.SetProjectError(ex);
 					throw;
 				}
-				return result;
 			}
 		}
 	}
