@@ -75,7 +75,6 @@ namespace LANRELIX.Business
                 } catch (Exception ex) {
                     ProjectData.SetProjectError(ex);
                     throw;
-                } finally {
                 }
             }
         }
@@ -87,7 +86,6 @@ namespace LANRELIX.Business
             } catch (Exception ex) {
                 ProjectData.SetProjectError(ex);
                 throw;
-            } finally {
             }
         }
 
@@ -98,7 +96,6 @@ namespace LANRELIX.Business
             } catch (Exception ex) {
                 ProjectData.SetProjectError(ex);
                 throw;
-            } finally {
             }
         }
 
@@ -109,7 +106,6 @@ namespace LANRELIX.Business
             } catch (Exception ex) {
                 ProjectData.SetProjectError(ex);
                 throw;
-            } finally {
             }
         }
 
@@ -120,7 +116,6 @@ namespace LANRELIX.Business
             } catch (Exception ex) {
                 ProjectData.SetProjectError(ex);
                 throw;
-            } finally {
             }
         }
 
@@ -131,7 +126,6 @@ namespace LANRELIX.Business
             } catch (Exception ex) {
                 ProjectData.SetProjectError(ex);
                 throw;
-            } finally {
             }
         }
 
@@ -152,7 +146,7 @@ namespace LANRELIX.Business
                 //A verificação de erros não é obrigatória, utilize caso seja realmente necessário,
                 //por exemplo: o programador quer impedir a inserção de um item sem código no banco,
                 //com o mesmo nome de outro existente ou seja lá o que for...
-                if ((!ByPassVerification))
+                if (!ByPassVerification)
                 {
                     Verificar_Erros(ref Item, true);
                 }
@@ -160,7 +154,6 @@ namespace LANRELIX.Business
             } catch (Exception ex) {
                 ProjectData.SetProjectError(ex);
                 throw;
-            } finally {
             }
         }
 
@@ -176,7 +169,7 @@ namespace LANRELIX.Business
                 //A verificação de erros não é obrigatória, utilize caso seja realmente necessário,
                 //por exemplo: o programador quer impedir a atualização de um item para um que já exista
                 //no banco de dados...
-                if ((!ByPassVerification))
+                if (!ByPassVerification)
                 {
                     // Passing Codigo lets the checks ignore the row being updated when they look
                     // for a duplicate code or name.
@@ -186,7 +179,6 @@ namespace LANRELIX.Business
             } catch (Exception ex) {
                 ProjectData.SetProjectError(ex);
                 throw;
-            } finally {
             }
 
         }
@@ -199,7 +191,6 @@ namespace LANRELIX.Business
             } catch (Exception ex) {
                 ProjectData.SetProjectError(ex);
                 throw;
-            } finally {
             }
         }
 
@@ -210,7 +201,6 @@ namespace LANRELIX.Business
             } catch (Exception ex) {
                 ProjectData.SetProjectError(ex);
                 throw;
-            } finally {
             }
         }
 
@@ -285,7 +275,6 @@ namespace LANRELIX.Business
             } catch (Exception ex) {
                 ProjectData.SetProjectError(ex);
                 throw;
-            } finally {
             }
         }
     }

@@ -1,7 +1,6 @@
 using System;
 using System.Data;
 using System.Data.OleDb;
-using System.Runtime.CompilerServices;
 using Microsoft.VisualBasic;
 using LANRELIX.Data;
 using LANRELIX.Objects;
@@ -18,7 +17,7 @@ namespace LANRELIX.Business
         /// The same public key token match is enforced here. It throws before any data access
         /// object exists.
         /// </summary>
-        public Database() : base()
+        public Database()
         {
             byte[] DLL = System.Reflection.Assembly.GetExecutingAssembly().GetName().GetPublicKeyToken();
             byte[] EXE = System.Reflection.Assembly.GetEntryAssembly().GetName().GetPublicKeyToken();
@@ -48,8 +47,7 @@ namespace LANRELIX.Business
 
         public string CommandText {
             get {
-                string ret = Data.CommandText;
-                return ret;
+                return Data.CommandText;
             }
             set {
                 Data.CommandText = value;
@@ -58,8 +56,7 @@ namespace LANRELIX.Business
 
         public void Create_Parameter(string Name, object Value, DbType Type)
         {
-            // GetObjectValue hands a boxed value type to the data layer as its own copy.
-            Data.Create_Parameter(Name, RuntimeHelpers.GetObjectValue(Value), Type);
+            Data.Create_Parameter(Name, Value, Type);
         }
 
         public DataSet Execute()

@@ -14,8 +14,7 @@ namespace LANRELIX.Business
         /// </summary>
         public static LANRELIX.Objects.Database.OleDBDatabase DatabaseInfo {
             get {
-                LANRELIX.Objects.Database.OleDBDatabase ret = LANRELIX.Data.Geral.DatabaseInfo;
-                return ret;
+                return LANRELIX.Data.Geral.DatabaseInfo;
             }
             set {
                 LANRELIX.Data.Geral.DatabaseInfo = value;
@@ -26,8 +25,7 @@ namespace LANRELIX.Business
 
         public static LANRELIX.Objects.Geral.eLanguage CurrentLanguage {
             get {
-                LANRELIX.Objects.Geral.eLanguage ret = _CurrentLanguage;
-                return ret;
+                return _CurrentLanguage;
             }
             set {
                 _CurrentLanguage = value;
@@ -36,8 +34,7 @@ namespace LANRELIX.Business
 
         public static bool AutoCommit {
             get {
-                bool ret = LANRELIX.Data.Geral.AutoCommit;
-                return ret;
+                return LANRELIX.Data.Geral.AutoCommit;
             }
         }
 
@@ -68,7 +65,6 @@ namespace LANRELIX.Business
             } catch (Exception ex) {
                 ProjectData.SetProjectError(ex);
                 throw;
-            } finally {
             }
         }
 
@@ -102,13 +98,13 @@ namespace LANRELIX.Business
         public static bool Verificar_BD(string SISTEMA, string VERSION_MAJOR, string VERSION_MINOR, string DEVELOPER)
         {
             try {
-                LANRELIX.Data.Sistema B_Sys = new LANRELIX.Data.Sistema();
-                DataTable sys_tbl = B_Sys.GetByCodigo(1).Tables[0];
-                if (sys_tbl.Rows.Count > 0)
+                LANRELIX.Data.Sistema sistema = new LANRELIX.Data.Sistema();
+                DataTable dtSistema = sistema.GetByCodigo(1).Tables[0];
+                if (dtSistema.Rows.Count > 0)
                 {
                     // The non-short-circuit & evaluates all four comparisons. Any null argument
                     // therefore raises an exception, which ends up reported as DB_ERROR.
-                    if (sys_tbl.Rows[0]["Nome"].ToString().ToUpper() == SISTEMA.ToUpper() & sys_tbl.Rows[0]["Version_Major"].ToString().ToUpper() == VERSION_MAJOR.ToUpper() & sys_tbl.Rows[0]["Version_Minor"].ToString().ToUpper() == VERSION_MINOR.ToUpper() & sys_tbl.Rows[0]["Developer"].ToString().ToUpper() == DEVELOPER.ToUpper())
+                    if (dtSistema.Rows[0]["Nome"].ToString().ToUpper() == SISTEMA.ToUpper() & dtSistema.Rows[0]["Version_Major"].ToString().ToUpper() == VERSION_MAJOR.ToUpper() & dtSistema.Rows[0]["Version_Minor"].ToString().ToUpper() == VERSION_MINOR.ToUpper() & dtSistema.Rows[0]["Developer"].ToString().ToUpper() == DEVELOPER.ToUpper())
                     {
                         return true;
                     } else {
@@ -122,7 +118,6 @@ namespace LANRELIX.Business
                 // Every failure, including a missing table or column, is replaced by a
                 // DatabaseException carrying only the DB_ERROR text.
                 throw new LANRELIX.Objects.Geral.DatabaseException(Business.My.Resources.Strings.DB_ERROR);
-            } finally {
             }
         }
     }

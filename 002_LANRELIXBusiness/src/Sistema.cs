@@ -47,7 +47,6 @@ namespace LANRELIX.Business
             } catch (Exception ex) {
                 ProjectData.SetProjectError(ex);
                 throw;
-            } finally {
             }
         }
 
@@ -60,7 +59,6 @@ namespace LANRELIX.Business
             } catch (Exception ex) {
                 ProjectData.SetProjectError(ex);
                 throw;
-            } finally {
             }
         }
 
@@ -71,7 +69,6 @@ namespace LANRELIX.Business
             } catch (Exception ex) {
                 ProjectData.SetProjectError(ex);
                 throw;
-            } finally {
             }
         }
 
@@ -122,7 +119,6 @@ namespace LANRELIX.Business
             } catch (Exception ex) {
                 ProjectData.SetProjectError(ex);
                 throw;
-            } finally {
             }
         }
     }

@@ -69,7 +69,6 @@ namespace LANRELIX.Objects
 			public object ToXML()
 			{
 				return
-						"" +
 						"<?xml version='1.0'?>" +
 						"<database>" +
 							"<provider>" + System.Security.SecurityElement.Escape(Provider) + "</provider>" +

@@ -46,9 +46,6 @@ namespace LANRELIX.Objects
 			}
 			public BusinessException(string message, object rowID) : base(message)
 			{
-				// This line is overwritten by the next one, so RowID ends up as rowID, which may
-				// be null.
-				RowID = null;
 				RowID = rowID;
 			}
 		}
