@@ -163,7 +163,6 @@ Public Class Geral
         ' the first check digit.
         Dim Soma As Integer = (Val(Codigo.Chars(0)) * 6 + Val(Codigo.Chars(1)) * 5 + Val(Codigo.Chars(2)) * 4 + Val(Codigo.Chars(3)) * 3 + Val(Codigo.Chars(4)) * 2 + Val(Codigo.Chars(5)) * 9 + Val(Codigo.Chars(6)) * 8 + Val(Codigo.Chars(7)) * 7 + Val(Codigo.Chars(8)) * 6 + Val(Codigo.Chars(9)) * 5 + Val(Codigo.Chars(10)) * 4 + Val(Codigo.Chars(11)) * 3 + Val(Codigo.Chars(12)) * 2)
         Resto = Soma Mod 11
-        Resto = Soma Mod 11
         If Resto < 2 Then
             Ret += "0"
         Else
@@ -409,7 +408,7 @@ Public Class Geral
     Public Sub DrawStringCenterAligned(ByRef Graphics As Object, ByVal s As String, ByVal font As Object, ByVal brush As Object, ByVal x1 As Single, ByVal x2 As Single, ByVal y As Single)
         Dim x As Single = 0
         ' Centres the measured width between x1 and x2.
-        Dim middlepoint As Object = x1 + (x2 - x1) / 2
+        Dim middlepoint As Single = x1 + (x2 - x1) / 2
         x = (middlepoint - (Graphics.MeasureString(s, font).Width / 2))
         Graphics.DrawString(s, font, brush, x, y)
     End Sub

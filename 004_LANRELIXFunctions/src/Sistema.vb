@@ -29,7 +29,7 @@ Public Class Sistema
     ''' <returns>Número Serial do Computador</returns>
     Function GetHDSerialNumber() As String
         Try
-            Dim ldsckpart As String = Left(Directory.GetDirectoryRoot(My.Application.Info.DirectoryPath), 1)
+            Dim strDriveLetter As String = Left(Directory.GetDirectoryRoot(My.Application.Info.DirectoryPath), 1)
             Dim strComputer As String = "."
 
             Dim wmi, wmiDisksNew, wmiPart, wmiLDisk, obj, op As Object
@@ -50,7 +50,7 @@ Public Class Sistema
                                 obj.DeviceID & """} WHERE AssocClass = Win32_LogicalDiskToPartition")
 
                     For Each j In wmiLDisk
-                        If (Left(j.DeviceID, 1)).ToUpper = ldsckpart.ToUpper Then
+                        If (Left(j.DeviceID, 1)).ToUpper = strDriveLetter.ToUpper Then
                             Return op.SerialNumber
                         End If
                     Next
@@ -66,14 +66,14 @@ Public Class Sistema
         If HashTable = Nothing Then
             HashTable = HASH_TABLE
         End If
-        Dim sortNumber As New Random
-        Dim sortedNumber As Integer = sortNumber.Next(0, HASH_TABLE.Length - 1)
+        Dim randomGenerator As New Random
+        Dim offset As Integer = randomGenerator.Next(0, HASH_TABLE.Length - 1)
         Dim charValue As Integer
 
         Dim hData(0 To Text.Length) As Integer
-        hData(0) = sortedNumber Xor &HFFFFFFFF
+        hData(0) = offset Xor &HFFFFFFFF
         For pos As Integer = 1 To Text.Length
-            Dim chrPos As Integer = (pos + sortedNumber) Mod HashTable.Length
+            Dim chrPos As Integer = (pos + offset) Mod HashTable.Length
             charValue = AscW(Text(pos - 1)) + (AscW(HashTable(chrPos)) * (chrPos + 1))
             If (pos Mod 2) = 0 Then
                 charValue = charValue Xor &HA15
@@ -89,12 +89,12 @@ Public Class Sistema
         If HashTable = Nothing Then
             HashTable = HASH_TABLE
         End If
-        Dim sortedNumber As Integer = Bytes(0) Xor &HFFFFFFFF
+        Dim offset As Integer = Bytes(0) Xor &HFFFFFFFF
         Dim charValue As Integer
         Dim oData As String = String.Empty
 
         For pos As Integer = 1 To Bytes.Length - 1
-            Dim chrPos As Integer = (pos + sortedNumber) Mod HashTable.Length
+            Dim chrPos As Integer = (pos + offset) Mod HashTable.Length
             charValue = Bytes(pos)
             If (pos Mod 2) = 0 Then
                 charValue = charValue Xor &HA15
