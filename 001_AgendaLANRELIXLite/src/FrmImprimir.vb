@@ -4,7 +4,7 @@ Public Class FrmImprimir
     Private DataSet As DataSet = Nothing
     Private Pagina As Integer
     Private RegistroAtual As Long
-    Private Count As Byte = 0
+    Private Colunas As Byte = 0
 
 #Region " CONTROL EVENTS "
 
@@ -63,12 +63,12 @@ Public Class FrmImprimir
 
         Pagina = 1
         RegistroAtual = 0
-        ' Count is the number of printed columns. The name column is always printed, and each
+        ' Colunas is the number of printed columns. The name column is always printed, and each
         ' checked option adds one. It must never be zero, because it divides the page width.
-        Count = 1
+        Colunas = 1
 
-        If (Me.RadTelefone.Checked) Then Me.Count += 1
-        If (Me.RadEmail.Checked) Then Me.Count += 1
+        If (Me.RadTelefone.Checked) Then Me.Colunas += 1
+        If (Me.RadEmail.Checked) Then Me.Colunas += 1
 
     End Sub
 
@@ -78,10 +78,10 @@ Public Class FrmImprimir
         Dim FonteTexto As New Font("Calibri", 11.0F, FontStyle.Regular)
         Dim FonteCabecalho As New Font("Tahoma", 10.0F, FontStyle.Regular)
 
-        Dim Right As StringFormat = Nothing
-        Dim Row As DataTable = Nothing
+        Dim Formato As StringFormat = Nothing
+        Dim Tabela As DataTable = Nothing
 
-        Dim Width As Integer
+        Dim LarguraNome As Integer
         Dim Top As Single
 
         e.Graphics.TextRenderingHint = System.Drawing.Text.TextRenderingHint.ClearTypeGridFit
@@ -90,8 +90,8 @@ Public Class FrmImprimir
         e.Graphics.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
 
 
-        Dim Telefone As Integer = 0
-        Dim Email As Integer = 0
+        Dim LarguraTelefone As Integer = 0
+        Dim LarguraEmail As Integer = 0
 
 
         ' The resource gives a new bitmap on each read, so it is released once drawn.
@@ -102,31 +102,31 @@ Public Class FrmImprimir
         e.Graphics.DrawString(My.Resources.Strings.RELATORIO_CONTATOS, FonteTitulo, Brushes.Navy, e.MarginBounds.Left + 70, e.MarginBounds.Top + 5)
         e.Graphics.DrawString("AgendaLANRELIX Lite 5.0.1", FonteTexto, Brushes.Black, e.MarginBounds.Left + 70, e.MarginBounds.Top + 30)
 
-        Right = New StringFormat()
-        Right.Alignment = StringAlignment.Far
+        Formato = New StringFormat()
+        Formato.Alignment = StringAlignment.Far
 
         e.Graphics.DrawString(My.Resources.Strings.PAGINA & " " & Format(Me.Pagina, "00"), FonteTexto, Brushes.Black, _
-            New RectangleF(e.MarginBounds.Right - 100, e.MarginBounds.Top + 5, 100, 20), Right)
+            New RectangleF(e.MarginBounds.Right - 100, e.MarginBounds.Top + 5, 100, 20), Formato)
 
         e.Graphics.DrawString(Format(DateTime.Now, My.Resources.Strings.DATE_FORMAT), FonteTexto, Brushes.Black, _
-            New RectangleF(e.MarginBounds.Right - 100, e.MarginBounds.Top + 30, 100, 20), Right)
+            New RectangleF(e.MarginBounds.Right - 100, e.MarginBounds.Top + 30, 100, 20), Formato)
 
-        Right.FormatFlags += StringFormatFlags.NoWrap
-        Right.Trimming = StringTrimming.EllipsisCharacter
+        Formato.FormatFlags += StringFormatFlags.NoWrap
+        Formato.Trimming = StringTrimming.EllipsisCharacter
 
         ' Each column gets an equal share of the page width, less a 10-unit gap. For example, a
-        ' width of 650 with Count 3 gives 650 / 3 - 10 = 206.67, which is stored as 207.
-        Width = e.MarginBounds.Width / Me.Count - 10
-        If (Me.RadTelefone.Checked) Then Telefone = e.MarginBounds.Width / Me.Count - 10
-        If (Me.RadEmail.Checked) Then Email = e.MarginBounds.Width / Me.Count - 10
+        ' width of 650 with Colunas 3 gives 650 / 3 - 10 = 206.67, which is stored as 207.
+        LarguraNome = e.MarginBounds.Width / Me.Colunas - 10
+        If (Me.RadTelefone.Checked) Then LarguraTelefone = e.MarginBounds.Width / Me.Colunas - 10
+        If (Me.RadEmail.Checked) Then LarguraEmail = e.MarginBounds.Width / Me.Colunas - 10
 
         e.Graphics.DrawString(My.Resources.Strings.NOME, FonteCabecalho, Brushes.Black, e.MarginBounds.Left, _
             e.MarginBounds.Top + 80)
-        If (Me.RadTelefone.Checked) Then e.Graphics.DrawString(My.Resources.Strings.TELEFONE, FonteCabecalho, Brushes.Black, e.MarginBounds.Left + Width + 10, _
+        If (Me.RadTelefone.Checked) Then e.Graphics.DrawString(My.Resources.Strings.TELEFONE, FonteCabecalho, Brushes.Black, e.MarginBounds.Left + LarguraNome + 10, _
             e.MarginBounds.Top + 80)
-        ' When the phone column is off, Telefone stays 0, so the e-mail column starts right after
-        ' the name column.
-        If (Me.RadEmail.Checked) Then e.Graphics.DrawString(My.Resources.Strings.EMAIL, FonteCabecalho, Brushes.Black, e.MarginBounds.Left + (Width + 10) + (Telefone + 10), _
+        ' When the phone column is off, LarguraTelefone stays 0, so the e-mail column starts right
+        ' after the name column.
+        If (Me.RadEmail.Checked) Then e.Graphics.DrawString(My.Resources.Strings.EMAIL, FonteCabecalho, Brushes.Black, e.MarginBounds.Left + (LarguraNome + 10) + (LarguraTelefone + 10), _
             e.MarginBounds.Top + 80)
 
         e.Graphics.DrawLine(Pens.Black, e.MarginBounds.Left, e.MarginBounds.Top + 98, e.MarginBounds.Right, _
@@ -134,66 +134,66 @@ Public Class FrmImprimir
 
         Top = e.MarginBounds.Top + 100
 
-        Row = Me.DataSet.Tables(0)
+        Tabela = Me.DataSet.Tables(0)
 
         ' The loop ends when all records are printed or a 20-unit row would pass the bottom
         ' margin. Records left over are printed on the next page, because RegistroAtual keeps its
         ' value between PrintPage calls.
-        Do While (Me.RegistroAtual < Row.Rows.Count) And (Top < e.MarginBounds.Bottom - 20)
+        Do While (Me.RegistroAtual < Tabela.Rows.Count) And (Top < e.MarginBounds.Bottom - 20)
 
-            Dim Heights As Integer = 20
+            Dim Altura As Integer = 20
 
             'DrawString...
-            Right.Dispose()
-            Right = New StringFormat()
-            Right.FormatFlags += StringFormatFlags.NoWrap
-            Right.Trimming = StringTrimming.EllipsisCharacter
+            Formato.Dispose()
+            Formato = New StringFormat()
+            Formato.FormatFlags += StringFormatFlags.NoWrap
+            Formato.Trimming = StringTrimming.EllipsisCharacter
 
-            e.Graphics.DrawString(Row.Rows(Me.RegistroAtual)("Nome"), FonteCabecalho, Brushes.Black, _
-                New RectangleF(e.MarginBounds.Left, Top, Width, 20), Right)
+            e.Graphics.DrawString(Tabela.Rows(Me.RegistroAtual)("Nome"), FonteCabecalho, Brushes.Black, _
+                New RectangleF(e.MarginBounds.Left, Top, LarguraNome, 20), Formato)
 
             If (Me.RadTelefone.Checked) Then
 
-                Dim R As New RectangleF(e.MarginBounds.Left + Width + 10, _
-                    Top, Telefone, 20)
+                Dim R As New RectangleF(e.MarginBounds.Left + LarguraNome + 10, _
+                    Top, LarguraTelefone, 20)
 
-                Dim S As SizeF = e.Graphics.MeasureString(Row.Rows(Me.RegistroAtual)("Telefone"), FonteCabecalho, _
+                Dim S As SizeF = e.Graphics.MeasureString(Tabela.Rows(Me.RegistroAtual)("Telefone"), FonteCabecalho, _
                     R.Width)
 
                 R.Height = S.Height
 
                 ' A row is as tall as its tallest wrapped phone or e-mail text, and never less
                 ' than 20. The name is drawn NoWrap, so it stays on one line.
-                If (S.Height > Heights) Then Heights = S.Height
+                If (S.Height > Altura) Then Altura = S.Height
 
-                e.Graphics.DrawString(Row.Rows(Me.RegistroAtual)("Telefone"), FonteCabecalho, Brushes.Black, R)
+                e.Graphics.DrawString(Tabela.Rows(Me.RegistroAtual)("Telefone"), FonteCabecalho, Brushes.Black, R)
 
             End If
 
             If (Me.RadEmail.Checked) Then
 
-                Dim R As New RectangleF(e.MarginBounds.Left + (Width + 10) + (Telefone + 10), _
-                    Top, Email, 20)
+                Dim R As New RectangleF(e.MarginBounds.Left + (LarguraNome + 10) + (LarguraTelefone + 10), _
+                    Top, LarguraEmail, 20)
 
-                Dim S As SizeF = e.Graphics.MeasureString(Row.Rows(Me.RegistroAtual)("Email"), FonteCabecalho, _
+                Dim S As SizeF = e.Graphics.MeasureString(Tabela.Rows(Me.RegistroAtual)("Email"), FonteCabecalho, _
                     R.Width)
 
                 R.Height = S.Height
 
-                If (S.Height > Heights) Then Heights = S.Height
+                If (S.Height > Altura) Then Altura = S.Height
 
-                e.Graphics.DrawString(Row.Rows(Me.RegistroAtual)("Email"), FonteCabecalho, Brushes.Black, R)
+                e.Graphics.DrawString(Tabela.Rows(Me.RegistroAtual)("Email"), FonteCabecalho, Brushes.Black, R)
 
             End If
 
-            Top += Heights
+            Top += Altura
 
             Me.RegistroAtual += 1
 
         Loop
 
-        Row = Nothing
-        Right.Dispose()
+        Tabela = Nothing
+        Formato.Dispose()
         FonteTitulo.Dispose()
         FonteTexto.Dispose()
         FonteCabecalho.Dispose()

@@ -1,7 +1,6 @@
 Imports LANRELIX.Business
 Imports LANRELIX.Objects.Geral
 Imports LANRELIX.Functions.Sistema
-Imports LANRELIX.Functions.SystemIO
 
 Public Class FrmPrincipal
 
