@@ -135,7 +135,7 @@ namespace LANRELIX.Data
 						// the match is anchored at the start. With "a", "%[a,á,à,â,ã]%" becomes
 						// "[a,á,à,â,ã]%".
 						value = Geral.Texto_Pesquisa(Letra);
-						value = Strings.Mid(value, 2, checked(value.Length - 1));
+						value = Strings.Mid(value, 2, value.Length - 1);
 					}
 					else
 					{
@@ -152,7 +152,7 @@ namespace LANRELIX.Data
 						}
 						// Drops the trailing comma and closes the class, giving "[A,Á,...,Z]%", so
 						// NOT LIKE keeps names whose first character is none of those letters.
-						value = Strings.Left(value, checked(value.Length - 1)) + "]%";
+						value = Strings.Left(value, value.Length - 1) + "]%";
 					}
 					sql += "ORDER BY Contatos.Nome";
 					this._Database.CommandText = sql;
