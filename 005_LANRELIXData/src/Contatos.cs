@@ -6,7 +6,7 @@ namespace LANRELIX.Data
 	using System;
 	using System.Data;
 	using System.Reflection;
-	
+
 	/// <summary>
 	/// Every query method sets CommandText before adding parameters, because setting it replaces
 	/// the command and so drops parameters left from an earlier call.

@@ -7,7 +7,7 @@ namespace LANRELIX.Data
 	using System.Data.Common;
 	using System.Data.OleDb;
 	using System.Reflection;
-	
+
 	public class Database
 	{
 		/// <summary>
