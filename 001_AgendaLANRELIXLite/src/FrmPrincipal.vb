@@ -377,7 +377,10 @@ Public Class FrmPrincipal
 #Region "Calravan"
 
     Private Sub AgendaSICPROToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AgendaSICPROToolStripMenuItem.Click
+        ' Under Mono, a default instance once shown as a dialog does not show again, so the exit
+        ' would show no offer: disposing it makes the exit build a fresh one.
         FrmAgendaSICPRO.ShowDialog()
+        FrmAgendaSICPRO.Dispose()
     End Sub
 
     Private Sub Panel1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel1.Paint
